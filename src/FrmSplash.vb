@@ -81,7 +81,7 @@ Public Class FrmSplash
 
     Sub disparaEmail()
 
-        Dim functions As New Configuracoes
+        Dim functions As New configuracao
         Dim de, para As String
         Dim chave As String = "1"
 

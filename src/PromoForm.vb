@@ -1,4 +1,4 @@
-Public Class PromoForm
+Public Class FrmMKT
     Dim TabelaEstado As Byte
     Dim Horario1 As Date
     Dim Horario2

@@ -8,6 +8,8 @@ Public Class RegistrationForm
         ' so it must be stopped here before its first tick.
         If My.Settings.Nome = "" Then
             Panel1.Visible = True
+            ' Mono stacks a panel made visible here below the picture, out of sight.
+            Panel1.BringToFront()
             Timer1.Enabled = False
             Return
         End If
@@ -62,7 +64,8 @@ Public Class RegistrationForm
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim configAcesso As New configuracao
-        If txtNome.Text = "" Or txtMail.Text = "" Or txtCelular.Text = "" Then
+        ' The phone mask's literals keep txtCelular.Text from ever being empty: test the digits.
+        If txtNome.Text = "" Or txtMail.Text = "" Or Not txtCelular.MaskFull Then
             MsgBox("Preencha todos os Campos para acessar o game", MsgBoxStyle.Exclamation, "Validação")
 
         Else
@@ -90,7 +93,7 @@ Public Class RegistrationForm
     End Sub
     Sub disparaEmail()
 
-        Dim x As New Configuracoes
+        Dim x As New configuracao
 
         Dim idregistro As String = "1"
         Dim msg As New MailMessage
