@@ -8,8 +8,10 @@ Module Ajuda
     ''' as telas que os testes abriram.
     ''' </summary>
     Sub Limpar()
-        For Each arquivo In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
-            If arquivo.Contains("Solitaire.Testes") Then IO.File.Delete(arquivo)
+        ' O Mono guarda o arquivo em <dados locais>/<empresa>/Solitaire.Testes_<evidência>/user.config.
+        Dim dados = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each pasta In IO.Directory.GetDirectories(dados).SelectMany(Function(empresa) IO.Directory.GetDirectories(empresa, "Solitaire.Testes_*"))
+            IO.File.Delete(IO.Path.Combine(pasta, "user.config"))
         Next
         My.Settings.Reload()
         My.Forms.RegistrationForm = Nothing

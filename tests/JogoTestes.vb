@@ -116,7 +116,9 @@ Public Class JogoTestes
     Sub UltimaCartaNaFundacaoAnunciaAVitoria()
         Using jogo = Abrir()
             For naipe = 0 To 3
-                jogo.Fundacoes(naipe).AddRange(Enumerable.Range(1, If(naipe < 2, 13, 12)).Select(Function(v) Carta(v, naipe)))
+                For valor = 1 To If(naipe < 2, 13, 12)
+                    jogo.Fundacoes(naipe).Add(Carta(valor, naipe))
+                Next
             Next
             jogo.Colunas(0).Add(Carta(13, 3))
             jogo.Colunas(1).Add(Carta(13, 2))
