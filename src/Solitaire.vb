@@ -62,8 +62,6 @@ Public Class Solitaire
         Next
         Estoque = baralho
         Descarte = New List(Of Carta)
-        selecionada = Nothing
-        Invalidate()
     End Sub
 
     ''' <summary>
