@@ -57,8 +57,9 @@ Public Class FrmSplash
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim conf As New configuracao
-        ' All three fields must be non-empty before anything is saved or sent.
-        If txtNome.Text = "" Or txtMail.Text = "" Or txtCelular.Text = "" Then
+        ' All three fields must be filled before anything is saved or sent; the phone mask's
+        ' literals keep txtCelular.Text from ever being empty, so its digits are tested.
+        If txtNome.Text = "" Or txtMail.Text = "" Or Not txtCelular.MaskFull Then
             MsgBox("Preencha todos os Campos para acessar o game", vbExclamation, "Validação")
         Else
             My.Settings.Nome = txtNome.Text
@@ -142,7 +143,8 @@ Public Class FrmSplash
         Dim smtp As New SmtpClient()
         smtp.Host = "smtp.empresa.example"
         smtp.Port = 587
-        Dim SUsuario As New NetworkCredential("contato@empresa.example", "SMTP_PASSWORD") 'o usuario de email e a senha do servidor onde voce hospedou o email de contato. o seu host de email
+        smtp.EnableSsl = True
+        Dim SUsuario As New NetworkCredential(My.Settings.SmtpUsuario, My.Settings.SmtpSenha) 'o usuario de email e a senha do servidor onde voce hospedou o email de contato. o seu host de email
         smtp.Credentials = SUsuario
 
         ' Realizando o envio
@@ -156,6 +158,9 @@ Public Class FrmSplash
                 smtp.Send(mail)
             Catch ex As Exception
 
+            Finally
+                smtp.Dispose()
+                mail.Dispose()
             End Try
 
         Else

@@ -62,13 +62,12 @@ Public Class FrmMKT
         Dim dia1 As String
         Dim mes1 As String
         Dim ano1 As String
-        ' Positions 1, 4 and 7 expect a short date with a two-digit day, a two-digit month and a
-        ' four-digit year, each separated by one character.
-        dia1 = Mid(strdatas, 1, 2)
-        mes1 = Mid(strdatas, 4, 2)
-        ano1 = Mid(strdatas, 7, 4)
+        ' Day, month and year are taken apart from today's date, whatever the short date format.
+        dia1 = Format(Now(), "dd")
+        mes1 = Format(Now(), "MM")
+        ano1 = Format(Now(), "yyyy")
 
-        myUrl = "http://boletoonline2.gamestore.example/Bancos/bradesco.aspx?vncdia=" & dia1 & "&vncMes=" & mes1 & "&ano=" & ano1 & "&CNPJ=" & sCNPJCPF & "&RazaoSocial=" & sBeneficiarioDescricao & "&Agencia=" & strAgencia & "&DigAg=" & Digccc1 & "&Conta=" & strConta & "&DigCC=" & DigAg & "&sSacadoCpf=" & sSacadoCpf & "&sSacado=" & sInstrucoes1 & "&sSacadoEndereco=" & sSacadoEndereco & "&sSacadoBairro=" & sSacadoBairro & "&sSacadoCidade=" & sSacadoCidade & "&sSacadoCep=" & sSacadoCep & "&sSacadoUF=" & sSacadoUF & "&sNossoNumero=" & srtnossonumeromenosum & "&sNumeroDocumento=" & strDocNumero & "&sValorBoleto=" & strValor & "&StrCarteira=" & strCarteira & "&sdescricao=" & STRDESCRICAO & ""
+        myUrl = "http://boletoonline2.gamestore.example/Bancos/bradesco.aspx?vncdia=" & dia1 & "&vncMes=" & mes1 & "&ano=" & ano1 & "&CNPJ=" & sCNPJCPF & "&RazaoSocial=" & sBeneficiarioDescricao & "&Agencia=" & strAgencia & "&DigAg=" & DigAg & "&Conta=" & strConta & "&DigCC=" & Digccc1 & "&sSacadoCpf=" & sSacadoCpf & "&sSacado=" & sSacado & "&sSacadoEndereco=" & sSacadoEndereco & "&sSacadoBairro=" & sSacadoBairro & "&sSacadoCidade=" & sSacadoCidade & "&sSacadoCep=" & sSacadoCep & "&sSacadoUF=" & sSacadoUF & "&sNossoNumero=" & srtnossonumeromenosum & "&sNumeroDocumento=" & strDocNumero & "&sValorBoleto=" & strValor & "&StrCarteira=" & strCarteira & "&sdescricao=" & STRDESCRICAO & ""
         Process.Start(myUrl)
 
 
@@ -86,8 +85,7 @@ Public Class FrmMKT
 
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        ' The end test compares text, so the countdown stops only when the long time format yields
-        ' exactly "00:00:00".
+        ' The end test compares text, so the label is always written as 24-hour "HH:mm:ss".
         If Label1.Text = "00:00:00" Then 'Se o Countdown tiver chegado ao fim
             ' The timer is stopped before the game opens so that later ticks do not open it again.
             Timer1.Enabled = False ' Desativa o Timer
@@ -95,8 +93,8 @@ Public Class FrmMKT
             Solitaire.Show()
         Else ' se o Countdown não tiver chegado ao fim
             ' The label text holds the countdown state: it is parsed back as a time, one second is
-            ' taken off, and it is written back in the long time format.
-            Label1.Text = FormatDateTime(DateAdd(DateInterval.Second, -1, Date.Parse(Label1.Text)), DateFormat.LongTime)
+            ' taken off, and it is written back as 24-hour "HH:mm:ss" with colons in any culture.
+            Label1.Text = Format(DateAdd(DateInterval.Second, -1, Date.Parse(Label1.Text)), "HH\:mm\:ss")
         End If
     End Sub
 

@@ -147,8 +147,10 @@ Public Class RegistrationForm
         servidorSMTP = "smtp.empresa.example"
         smtp.Host = servidorSMTP 'Servidor
         smtp.Port = 587
+        smtp.EnableSsl = True
 
-        Dim nc As New NetworkCredential("contato@empresa.example", "SMTP_PASSWORD")
+        ' The account comes from the application settings (Solitaire.exe.config), not the code.
+        Dim nc As New NetworkCredential(My.Settings.SmtpUsuario, My.Settings.SmtpSenha)
         smtp.Credentials = nc
 
 
@@ -164,6 +166,9 @@ Public Class RegistrationForm
 
 
             Catch ex As Exception
+            Finally
+                smtp.Dispose()
+                msg.Dispose()
             End Try
 
 

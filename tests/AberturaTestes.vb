@@ -87,14 +87,23 @@ Public Class AberturaTestes
         Assert.False(My.Forms.FrmMKT.Visible)
     End Sub
 
-    <Fact>
-    Sub PromocaoContaUmMinutoEAbreOJogo()
+    ' Em en-US a hora longa tem 12 horas ("12:00:59 AM"): a contagem tem de chegar a zero assim mesmo.
+    <Theory>
+    <InlineData("pt-BR")>
+    <InlineData("en-US")>
+    Sub PromocaoContaUmMinutoEAbreOJogo(cultura As String)
         Limpar()
-        Dim promocao = My.Forms.FrmMKT
-        promocao.Show()
-        Assert.Equal("00:01:00", promocao.Label1.Text)
-        EsperarAte(Function() Not promocao.Timer1.Enabled, 15)
-        Assert.Equal("00:00:00", promocao.Label1.Text)
-        Assert.True(My.Forms.Solitaire.Visible)
+        Dim anterior = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(cultura)
+        Try
+            Dim promocao = My.Forms.FrmMKT
+            promocao.Show()
+            Assert.Equal("00:01:00", promocao.Label1.Text)
+            EsperarAte(Function() Not promocao.Timer1.Enabled, 15)
+            Assert.Equal("00:00:00", promocao.Label1.Text)
+            Assert.True(My.Forms.Solitaire.Visible)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = anterior
+        End Try
     End Sub
 End Class

@@ -83,6 +83,24 @@ Namespace My
                 Return CType(Me("ConexaoBanco"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("contato@empresa.example")>  _
+        Public ReadOnly Property SmtpUsuario() As String
+            Get
+                Return CType(Me("SmtpUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property SmtpSenha() As String
+            Get
+                Return CType(Me("SmtpSenha"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
