@@ -99,8 +99,8 @@ Public Class FrmSplash
 
         para = ""
         Dim telefone As String = ""
-        Dim rodape As String = ("http://www.empresa.example/mailbag/rodape.png")
-        Dim cabecalho As String = ("http://www.empresa.example/toponews/news.jpg")
+        Dim rodape As String = "http://www.empresa.example/mailbag/rodape.png"
+        Dim cabecalho As String = "http://www.empresa.example/toponews/news.jpg"
 
         ' Informando a regasão pt-br, que contempla o cadastro de ç
         mail.SubjectEncoding = Encoding.GetEncoding("ISO-8859-1")

@@ -36,17 +36,16 @@ Public Class RegistrationForm
 
     Sub GravaData()
         Dim datas As Date
-        datas = (FormatDateTime(Now, DateFormat.ShortDate))
+        datas = FormatDateTime(Now, DateFormat.ShortDate)
         lbldataEx.Text = ""
         ' The expiry date is written only when none is stored, so it stays fixed at the first
         ' completed load. It is five days ahead, as a short date in the current culture; a first
         ' run on the 10th stores the 15th.
         If My.Settings.tempo = "" Then
             Dim tempo As Object
-            Dim d As Date = DateTime.Now
-            tempo = d.AddDays(5)
+            tempo = DateTime.Now.AddDays(5)
             tempo = FormatDateTime(tempo, DateFormat.ShortDate)
-            My.Settings.tempo = (tempo)
+            My.Settings.tempo = tempo
             My.Settings.Save()
             My.Settings.Reload()
         End If
@@ -80,7 +79,7 @@ Public Class RegistrationForm
             disparaEmail()
 
 
-            Dim datainicio As Date = (FormatDateTime(Now, DateFormat.ShortDate))
+            Dim datainicio As Date = FormatDateTime(Now, DateFormat.ShortDate)
             Dim SessaoID As Boolean
 
             SessaoID = configAcesso.CadastraSessaoChat("Site", txtNome.Text, datainicio, "True", "EmpresaExemplo", "PacienciaClassica", "1", "00000")
@@ -142,10 +141,7 @@ Public Class RegistrationForm
             "</html>"
 
         Dim smtp As SmtpClient = New SmtpClient
-        Dim Ok As Boolean
-        Dim servidorSMTP As String = ""
-        servidorSMTP = "smtp.empresa.example"
-        smtp.Host = servidorSMTP 'Servidor
+        smtp.Host = "smtp.empresa.example" 'Servidor
         smtp.Port = 587
         smtp.EnableSsl = True
 
@@ -156,9 +152,7 @@ Public Class RegistrationForm
 
         ' Mail is sent only when the probe succeeds; a send error is ignored so start-up
         ' continues.
-        Ok = ExisteConexaoInternet()
-
-        If Ok = True Then
+        If ExisteConexaoInternet() Then
 
             Try
 
