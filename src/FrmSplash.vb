@@ -73,7 +73,7 @@ Public Class FrmSplash
             disparaEmail()
 
             Dim _dataAtual As Date = FormatDateTime(Now, DateFormat.ShortDate)
-            Dim tr As Boolean = conf.CadastraSessaoChat("Site", txtNome.Text, _dataAtual, "True", "Peldavio", "PacienciaClassica", "1", "00000")
+            Dim sessaoGravada As Boolean = conf.CadastraSessaoChat("Site", txtNome.Text, _dataAtual, "True", "Peldavio", "PacienciaClassica", "1", "00000")
             Timer1.Enabled = True
 
         End If

@@ -5,9 +5,9 @@ Public Class FrmMKT
     Dim Horario3
 
     Private Sub Button1_Click(sender As Object, e As EventArgs)
-        Dim X As New System.Diagnostics.Process
-        X.StartInfo.FileName = "http://www.gamestore.example/store2018/ecommerce.aspx?ID=137"
-        X.Start()
+        Dim processo As New System.Diagnostics.Process
+        processo.StartInfo.FileName = "http://www.gamestore.example/store2018/ecommerce.aspx?ID=137"
+        processo.Start()
     End Sub
     ''' <summary>
     ''' Opens a slip built from fixed values in the browser, with today as the due date.
@@ -100,8 +100,8 @@ Public Class FrmMKT
 
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim X As New System.Diagnostics.Process
-        X.StartInfo.FileName = "http://www.gamestore.example/store2018/ecommerce.aspx?ID=137"
-        X.Start()
+        Dim processo As New System.Diagnostics.Process
+        processo.StartInfo.FileName = "http://www.gamestore.example/store2018/ecommerce.aspx?ID=137"
+        processo.Start()
     End Sub
 End Class

@@ -80,9 +80,9 @@ Public Class RegistrationForm
 
 
             Dim datainicio As Date = FormatDateTime(Now, DateFormat.ShortDate)
-            Dim SessaoID As Boolean
+            Dim sessaoGravada As Boolean
 
-            SessaoID = configAcesso.CadastraSessaoChat("Site", txtNome.Text, datainicio, "True", "EmpresaExemplo", "PacienciaClassica", "1", "00000")
+            sessaoGravada = configAcesso.CadastraSessaoChat("Site", txtNome.Text, datainicio, "True", "EmpresaExemplo", "PacienciaClassica", "1", "00000")
             ' The progress bar starts only after registration.
             Timer1.Enabled = True
 
@@ -99,7 +99,7 @@ Public Class RegistrationForm
         Dim myRegEx As String = "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$"
         Dim _nome As String = txtNome.Text
         Dim _emailDest As String = txtMail.Text
-        Dim nome As String = txtCelular.Text
+        Dim tel As String = txtCelular.Text
 
         Dim conta As String = ""
         Dim html As String = ""
